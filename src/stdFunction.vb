@@ -206,7 +206,7 @@ Module stdFunction
 
         For sp = 1 To MaxLength
             If Microsoft.VisualBasic.Mid(sdata, sp, 1) = ControlChars.Quote Then
-                wrkString = wrkString & ControlChars.Quote
+                wrkString = wrkString & ControlChars.Quote & ControlChars.Quote
             Else
                 wrkString = wrkString & Microsoft.VisualBasic.Mid(sdata, sp, 1)
             End If
