@@ -51,7 +51,6 @@ Partial Public Class FormMain
         '
         'ListBox1
         '
-        Me.ListBox1.ItemHeight = 12
         Me.ListBox1.Location = New System.Drawing.Point(16, 48)
         Me.ListBox1.Name = "ListBox1"
         Me.ListBox1.Size = New System.Drawing.Size(424, 220)
