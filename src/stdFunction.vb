@@ -21,10 +21,12 @@ Module stdFunction
         extname = ""
 
         untilFilename = 0
-        ' The extension is whatever follows the last dot in the whole string.
+        ' The extension is whatever follows the last dot of the file name; a dot in a folder does not count.
         For lp = fullpathLength To 1 Step -1
             If Microsoft.VisualBasic.Mid(fullpath, lp, 1) = "." Then
                 untilFilename = lp
+                Exit For
+            ElseIf Microsoft.VisualBasic.Mid(fullpath, lp, 1) = "\" Then
                 Exit For
             End If
         Next lp
