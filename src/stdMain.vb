@@ -24,12 +24,12 @@ Module stdMain
         args = System.Environment.GetCommandLineArgs
 
         If args.Length > 1 Then
-            fullPath = CType(args.GetValue(1), String)
+            fullPath = args(1)
             SeparateFromFullPath(fullPath, dirName, fileName, extName)
             ' Only an .xls path, in any letter case, fills the m_ fields; otherwise they stay
             ' empty.
             If UCase(extName) = "XLS" Then
-                m_fullPath = args.GetValue(1)
+                m_fullPath = fullPath
                 m_dirName = dirName
                 m_fileName = fileName
                 m_extName = extName
