@@ -44,7 +44,7 @@ Module stdMain
         ' The list includes this process, so a second entry means another instance with the same
         ' process name is running.
         If UBound(myProcesses) > 0 Then
-            MessageBox.Show("2重起動はできません。", "起動時エラー", MessageBoxButtons.OK, MessageBoxIcon.Error Or MessageBoxIcon.None Or MessageBoxIcon.Exclamation)
+            MessageBox.Show("2重起動はできません。", "起動時エラー", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End If
 
