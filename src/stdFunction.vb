@@ -135,13 +135,12 @@ Module stdFunction
         '-------------------------------------------------------------------------------
         Dim col As New Microsoft.VisualBasic.Collection
         Dim incount As Integer
-        Dim cp, sp, bufLen As Integer
+        Dim cp, bufLen As Integer
         Dim sbuf As String
         Dim quoteFlag As Boolean
 
         bufLen = Microsoft.VisualBasic.Len(buf)
         cp = 0
-        sp = 0
         quoteFlag = False
 
         For incount = 1 To bufLen
@@ -196,11 +195,8 @@ Module stdFunction
         'ＨＮ：        PackData
         'ＦＮ：        入力データをパックする
         '-------------------------------------------------------------------------------
-        Dim quoteFlag As Boolean
-
         Dim MaxLength As Integer
         Dim sp As Integer
-        Dim buf As String
         Dim wrkString As String
 
         MaxLength = Microsoft.VisualBasic.Len(sdata)
