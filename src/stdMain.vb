@@ -13,7 +13,7 @@ Module stdMain
 
     <System.STAThread()> Public Sub main()
 
-        Dim v As String
+        Dim exePath As String
         Dim args() As String
 
         Dim dirName As String
@@ -49,9 +49,9 @@ Module stdMain
         End If
 
         'Toolsへの登録のための情報取得
-        v = System.Reflection.Assembly.GetExecutingAssembly.Location
+        exePath = System.Reflection.Assembly.GetExecutingAssembly.Location
         ' StartupDirectory becomes the executable's folder, without a trailing backslash.
-        SeparateFromFullPath(v, dirName, fileName, extName)
+        SeparateFromFullPath(exePath, dirName, fileName, extName)
         StartupDirectory = dirName
 
         Dim fm As FormMain
